@@ -1,0 +1,156 @@
+' Stand-in for DevExpress.XtraGrid: a grid built on DataGridView. It shows the rows of its
+' DataSource and DataMember through the form's BindingContext, so the grid, the bound boxes and
+' BindingContext(DataSource, DataMember) share one current row.
+Imports System.Collections.Generic
+Imports System.ComponentModel
+Imports DevExpress.XtraEditors.Repository
+
+Namespace DevExpress.XtraGrid
+
+    Public Class SelectionChangedEventArgs
+        Inherits EventArgs
+    End Class
+
+    Public Class GridControl
+        Inherits DataGridView
+
+        Private _mainView As DevExpress.XtraGrid.Views.Grid.GridView
+        Private _shownRow As Integer = -1
+
+        Public Sub New()
+            AutoGenerateColumns = False
+            AllowUserToAddRows = False
+            AllowUserToDeleteRows = False
+            MultiSelect = False
+            SelectionMode = DataGridViewSelectionMode.CellSelect
+        End Sub
+
+        Public Property MainView() As DevExpress.XtraGrid.Views.Grid.GridView
+            Get
+                Return _mainView
+            End Get
+            Set(ByVal value As DevExpress.XtraGrid.Views.Grid.GridView)
+                _mainView = value
+                value.GridControl = Me
+            End Set
+        End Property
+
+        ''' <summary>The current-row manager that the form's bound boxes share.</summary>
+        Friend ReadOnly Property Manager() As CurrencyManager
+            Get
+                Return CType(BindingContext(DataSource, DataMember), CurrencyManager)
+            End Get
+        End Property
+
+        ''' <summary>Redraws the rows from the data.</summary>
+        Public Sub RefreshDataSource()
+            Invalidate()
+        End Sub
+
+        Protected Overrides Sub OnCreateControl()
+            For Each column As DevExpress.XtraGrid.Columns.GridColumn In _mainView.Columns
+                Dim shown As DataGridViewColumn
+                If TypeOf column.ColumnEdit Is RepositoryItemCheckEdit Then
+                    shown = New DataGridViewCheckBoxColumn()
+                Else
+                    shown = New DataGridViewTextBoxColumn()
+                End If
+                shown.DataPropertyName = column.FieldName
+                shown.HeaderText = column.Caption
+                shown.Name = column.FieldName
+                shown.Tag = column
+                shown.Visible = column.Visible
+                Columns.Add(shown)
+            Next
+            MyBase.OnCreateControl()
+        End Sub
+
+        ' A row that the user moves to is made current first, so that the bound boxes show it
+        ' when SelectionChanged is raised.
+        Protected Overrides Sub OnCurrentCellChanged(ByVal e As EventArgs)
+            MyBase.OnCurrentCellChanged(e)
+            If CurrentCell Is Nothing OrElse Not ContainsFocus OrElse CurrentCell.RowIndex = _shownRow Then Return
+            _shownRow = CurrentCell.RowIndex
+            If Manager.Position <> _shownRow Then Manager.Position = _shownRow
+            _mainView.RaiseSelectionChanged()
+        End Sub
+
+        ' A click on a tick commits it to the row and raises its editor's CheckedChanged.
+        Protected Overrides Sub OnCurrentCellDirtyStateChanged(ByVal e As EventArgs)
+            MyBase.OnCurrentCellDirtyStateChanged(e)
+            If Not IsCurrentCellDirty Then Return
+            Dim column As DevExpress.XtraGrid.Columns.GridColumn = TryCast(CurrentCell.OwningColumn.Tag, DevExpress.XtraGrid.Columns.GridColumn)
+            Dim checkEdit As RepositoryItemCheckEdit = TryCast(column?.ColumnEdit, RepositoryItemCheckEdit)
+            If checkEdit Is Nothing Then Return
+            CommitEdit(DataGridViewDataErrorContexts.Commit)
+            checkEdit.RaiseCheckedChanged(Me)
+        End Sub
+
+        Protected Overrides Sub OnLeave(ByVal e As EventArgs)
+            MyBase.OnLeave(e)
+            _mainView.RaiseLostFocus()
+        End Sub
+    End Class
+
+End Namespace
+
+Namespace DevExpress.XtraGrid.Columns
+
+    Public Class GridColumn
+        Inherits Component
+
+        Public Property Caption() As String = ""
+        Public Property FieldName() As String = ""
+        Public Property ColumnEdit() As RepositoryItem
+        Public Property Visible() As Boolean = True
+    End Class
+
+End Namespace
+
+Namespace DevExpress.XtraGrid.Views.Grid
+
+    Public Class GridView
+        Inherits Component
+
+        Public Event SelectionChanged As EventHandler(Of DevExpress.XtraGrid.SelectionChangedEventArgs)
+        Public Event LostFocus As EventHandler
+
+        Public ReadOnly Property Columns() As New List(Of DevExpress.XtraGrid.Columns.GridColumn)
+        Public Property GridControl() As DevExpress.XtraGrid.GridControl
+
+        ''' <summary>The number of rows shown.</summary>
+        Public ReadOnly Property RowCount() As Integer
+            Get
+                Return GridControl.Rows.Count
+            End Get
+        End Property
+
+        ''' <summary>Adds a row through the shared current-row manager and makes it current.</summary>
+        Public Sub AddNewRow()
+            GridControl.Manager.AddNew()
+        End Sub
+
+        ''' <summary>
+        ''' Ends the grid's cell edit and the current row's edit: what the bound boxes hold is
+        ''' written to the row first.
+        ''' </summary>
+        Public Sub UpdateCurrentRow()
+            GridControl.EndEdit()
+            Dim manager As CurrencyManager = GridControl.Manager
+            If manager.Count = 0 Then Return
+            For Each binding As Binding In manager.Bindings
+                binding.WriteValue()
+            Next
+            manager.EndCurrentEdit()
+        End Sub
+
+        Friend Sub RaiseSelectionChanged()
+            RaiseEvent SelectionChanged(Me, New DevExpress.XtraGrid.SelectionChangedEventArgs())
+        End Sub
+
+        Friend Sub RaiseLostFocus()
+            RaiseEvent LostFocus(Me, EventArgs.Empty)
+        End Sub
+    End Class
+
+End Namespace
