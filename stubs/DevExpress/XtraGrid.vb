@@ -75,14 +75,23 @@ Namespace DevExpress.XtraGrid
             _mainView.RaiseSelectionChanged()
         End Sub
 
-        ' A click on a tick commits it to the row and raises its editor's CheckedChanged.
-        Protected Overrides Sub OnCurrentCellDirtyStateChanged(ByVal e As EventArgs)
-            MyBase.OnCurrentCellDirtyStateChanged(e)
-            If Not IsCurrentCellDirty Then Return
+        ' A click on a tick, or Space on it, commits it to the row and raises its editor's CheckedChanged.
+        Protected Overrides Sub OnCellContentClick(ByVal e As DataGridViewCellEventArgs)
+            MyBase.OnCellContentClick(e)
+            CommitTick()
+        End Sub
+
+        Protected Overrides Sub OnKeyUp(ByVal e As KeyEventArgs)
+            MyBase.OnKeyUp(e)
+            If e.KeyCode = Keys.Space Then CommitTick()
+        End Sub
+
+        Private Sub CommitTick()
+            If CurrentCell Is Nothing OrElse Not IsCurrentCellInEditMode Then Return
             Dim column As DevExpress.XtraGrid.Columns.GridColumn = TryCast(CurrentCell.OwningColumn.Tag, DevExpress.XtraGrid.Columns.GridColumn)
             Dim checkEdit As RepositoryItemCheckEdit = TryCast(column?.ColumnEdit, RepositoryItemCheckEdit)
             If checkEdit Is Nothing Then Return
-            CommitEdit(DataGridViewDataErrorContexts.Commit)
+            EndEdit()
             checkEdit.RaiseCheckedChanged(Me)
         End Sub
 
@@ -142,6 +151,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 binding.WriteValue()
             Next
             manager.EndCurrentEdit()
+            ' Mono's grid shows a committed new row twice: it is shown anew from the data.
+            If GridControl.Rows.Count <> manager.Count Then manager.Refresh()
         End Sub
 
         Friend Sub RaiseSelectionChanged()

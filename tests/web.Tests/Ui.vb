@@ -24,7 +24,7 @@ Friend Class Ui
         answers.Enqueue(Sub(box)
                             Dim text As String = CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
                             Messages.Add(text & "|" & box.Text)
-                            box.Controls.OfType(Of Button)().First(Function(b) b.DialogResult = answer).PerformClick()
+                            box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = answer.ToString()).PerformClick()
                         End Sub)
     End Sub
 
@@ -56,7 +56,12 @@ Friend Class Ui
         If answers.Count = 0 Then Return
         For Each form As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If form.Modal AndAlso form.Visible AndAlso seen.Add(form) Then
-                answers.Dequeue()(form)
+                Try
+                    answers.Dequeue()(form)
+                Catch ex As Exception
+                    Messages.Add("unanswered: " & ex.Message)
+                    form.DialogResult = DialogResult.Cancel
+                End Try
                 Return
             End If
         Next
