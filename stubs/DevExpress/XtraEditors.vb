@@ -164,7 +164,8 @@ Namespace DevExpress.XtraEditors
                 Return Value
             End Get
             Set(ByVal value As Object)
-                Me.Value = Convert.ToDecimal(value)
+                ' A value out of range is taken to the nearest end of it.
+                Me.Value = Math.Min(Math.Max(Convert.ToDecimal(value), Minimum), Maximum)
             End Set
         End Property
 
@@ -176,7 +177,7 @@ Namespace DevExpress.XtraEditors
 
     ''' <summary>
     ''' A link: it shows its caption and, once its Click handlers have run, opens its EditValue
-    ''' through the shell.
+    ''' through xdg-open.
     ''' </summary>
     Public Class HyperLinkEdit
         Inherits LinkLabel
@@ -219,7 +220,8 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Sub OnClick(ByVal e As EventArgs)
             MyBase.OnClick(e)
             Dim target As String = If(_editValue Is Nothing, "", _editValue.ToString())
-            If target <> "" Then Process.Start(target)
+            ' The desktop's opener stands in for the Windows shell.
+            If target <> "" Then Process.Start(New ProcessStartInfo("xdg-open", """" & target & """") With {.UseShellExecute = False})
         End Sub
     End Class
 
