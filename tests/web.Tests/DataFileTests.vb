@@ -4,12 +4,6 @@ Public Class DataFileTests
     Private Shared ReadOnly Sjis As Encoding = Encoding.GetEncoding("Shift_JIS")
     Private Const Header As String = "code,image,key,memo,sort,title,url,url1,ch"
 
-    Private Shared Function NewFolder() As String
-        Dim folder As String = Path.Combine(Path.GetTempPath(), "web-tests-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(folder)
-        Return folder
-    End Function
-
     ''' <summary>Three entries: a quoted comma, Japanese text with a two-line memo, empty fields.</summary>
     Friend Shared Function WriteList(ByVal folder As String) As String
         Dim file As String = Path.Combine(folder, "list.csv")
@@ -29,7 +23,7 @@ Public Class DataFileTests
     <Fact>
     Public Sub OpenFillsTheGridAndClearsTheTicks()
         Using form As DataForm1 = Ui.Open(), answers As New Ui()
-            OpenList(form, answers, WriteList(NewFolder()))
+            OpenList(form, answers, WriteList(Ui.NewFolder()))
 
             Dim table As DataTable = form.DataSet11.データテーブル
             Assert.Equal(3, table.Rows.Count)
@@ -49,7 +43,7 @@ Public Class DataFileTests
     <Fact>
     Public Sub OpenOfAFileThatLacksAColumnShowsTheErrorAndLeavesTheListEmpty()
         Using form As DataForm1 = Ui.Open(), answers As New Ui()
-            Dim file As String = Path.Combine(NewFolder(), "short.csv")
+            Dim file As String = Path.Combine(Ui.NewFolder(), "short.csv")
             IO.File.WriteAllText(file, "code,image,key,memo,sort,title,url" & vbCrLf & "A,,,,1,T,U" & vbCrLf, Sjis)
             answers.Choose(form.OpenFileDialog2, file)
             answers.Reply(DialogResult.OK)
@@ -63,7 +57,7 @@ Public Class DataFileTests
 
     <Fact>
     Public Sub SaveWritesShiftJisThatOpensAgainToTheSameRows()
-        Dim folder As String = NewFolder()
+        Dim folder As String = Ui.NewFolder()
         Dim saved As String = Path.Combine(folder, "saved.csv")
         Using form As DataForm1 = Ui.Open(), answers As New Ui()
             OpenList(form, answers, WriteList(folder))
@@ -102,7 +96,7 @@ Public Class DataFileTests
     <Fact>
     Public Sub NewEmptiesTheListAndGivesOneRowToEdit()
         Using form As DataForm1 = Ui.Open(), answers As New Ui()
-            OpenList(form, answers, WriteList(NewFolder()))
+            OpenList(form, answers, WriteList(Ui.NewFolder()))
             form.SimpleButton20.PerformClick()
             Ui.Pump()
 
@@ -116,7 +110,7 @@ Public Class DataFileTests
     <Fact>
     Public Sub NewWithUnsavedChangesAsksToSaveFirst()
         Using form As DataForm1 = Ui.Open(), answers As New Ui()
-            OpenList(form, answers, WriteList(NewFolder()))
+            OpenList(form, answers, WriteList(Ui.NewFolder()))
             form.CheckBox1.Checked = True
             answers.Reply(DialogResult.No)
             form.SimpleButton20.PerformClick()

@@ -3,14 +3,8 @@ Imports System.Text
 Public Class HtmlTests
     Private Const Template As String = "<a href=""$url_1$"">$title$</a> $url_2$ <img src=""$image$""> $memo$"
 
-    Private Shared Function NewFolder() As String
-        Dim folder As String = Path.Combine(Path.GetTempPath(), "web-tests-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(folder)
-        Return folder
-    End Function
-
     Private Shared Sub LoadTemplate(ByVal form As DataForm1, ByVal answers As Ui)
-        Dim file As String = Path.Combine(NewFolder(), "template.html")
+        Dim file As String = Path.Combine(Ui.NewFolder(), "template.html")
         IO.File.WriteAllText(file, Template)
         answers.Choose(form.OpenFileDialog1, file)
         form.SimpleButton1.PerformClick()
@@ -59,7 +53,7 @@ Public Class HtmlTests
 
     <Fact>
     Public Sub CreateBuildsTheTableOfTheTickedRowsInSortOrder()
-        Dim folder As String = NewFolder()
+        Dim folder As String = Ui.NewFolder()
         Dim list As String = Path.Combine(folder, "five.csv")
         IO.File.WriteAllText(list, "code,image,key,memo,sort,title,url,url1,ch" & vbCrLf &
             "c,,,,3,T3,u3,,True" & vbCrLf & "e,,,,5,T5,u5,,True" & vbCrLf & "a,i1,,m1,1,T1,u1,v1,True" & vbCrLf &
@@ -109,7 +103,7 @@ Public Class HtmlTests
 
     <Fact>
     Public Sub CopyPutsTheResultOnTheClipboardAndSaveWritesIt()
-        Dim saved As String = Path.Combine(NewFolder(), "table.html")
+        Dim saved As String = Path.Combine(Ui.NewFolder(), "table.html")
         Using form As DataForm1 = Ui.Open(), answers As New Ui()
             form.RichTextBox2.Text = "<table>表</table>"
             form.SimpleButton3.PerformClick()
@@ -126,7 +120,7 @@ Public Class HtmlTests
 
     ''' <summary>Puts a stand-in xdg-open first on PATH and returns what it was asked to open.</summary>
     Private Shared Function Opened(ByVal action As Action) As String
-        Dim bin As String = NewFolder()
+        Dim bin As String = Ui.NewFolder()
         Dim log As String = Path.Combine(bin, "opened")
         IO.File.WriteAllText(Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > " & log & vbLf)
         Shell("chmod +x " & Path.Combine(bin, "xdg-open"), AppWinStyle.Hide, True)

@@ -5,9 +5,7 @@ Public Class RecordTests
 
     Private Shared Function OpenWithList(ByVal answers As Ui) As DataForm1
         Dim form As DataForm1 = Ui.Open()
-        Dim folder As String = Path.Combine(Path.GetTempPath(), "web-tests-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(folder)
-        DataFileTests.OpenList(form, answers, DataFileTests.WriteList(folder))
+        DataFileTests.OpenList(form, answers, DataFileTests.WriteList(Ui.NewFolder()))
         Return form
     End Function
 

@@ -74,10 +74,24 @@ Friend Class Ui
         Next
     End Sub
 
+    ''' <summary>Presses keys in the window through the X server, as a keyboard does (xdotool key names).</summary>
+    Public Shared Sub Press(ByVal form As Form, ByVal keys As String)
+        Shell("xdotool windowfocus --sync " & form.Handle.ToString() & " key " & keys, AppWinStyle.Hide, True)
+        Pump()
+    End Sub
+
+    ''' <summary>A new empty folder for the files of one test.</summary>
+    Public Shared Function NewFolder() As String
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "web-tests-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Return folder
+    End Function
+
     ''' <summary>A new main window, shown and loaded.</summary>
     Public Shared Function Open() As DataForm1
         Dim form As New DataForm1()
         form.Show()
+        form.Activate()
         Pump()
         Return form
     End Function
