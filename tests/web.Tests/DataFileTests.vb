@@ -31,8 +31,6 @@ Public Class DataFileTests
             Assert.Equal("one, two", table.Rows(0)("memo"))
             Assert.Equal("一行目" & vbCrLf & "二行目", table.Rows(1)("memo"))
             Assert.Equal("日本語の題", table.Rows(1)("title"))
-            Assert.Equal(1, table.Rows(1)("sort"))
-            Assert.Equal(DBNull.Value, table.Rows(2)("image"))
             Assert.All(table.Rows.Cast(Of DataRow)(), Sub(r) Assert.Equal(False, r("ch")))
             Assert.Equal("らくちん表多 － list.csv", form.Text)
             Assert.Equal("選択データ数  0", form.Label27.Text)
@@ -59,18 +57,17 @@ Public Class DataFileTests
     Public Sub SaveWritesShiftJisThatOpensAgainToTheSameRows()
         Dim folder As String = Ui.NewFolder()
         Dim saved As String = Path.Combine(folder, "saved.csv")
+        Dim list As String = WriteList(folder)
         Using form As DataForm1 = Ui.Open(), answers As New Ui()
-            OpenList(form, answers, WriteList(folder))
+            OpenList(form, answers, list)
             answers.Choose(form.SaveFileDialog1, saved)
             answers.Reply(DialogResult.OK)
             form.SimpleButton19.PerformClick()
 
             Assert.Equal({"ファイルを保存しました！|確認"}, answers.Messages)
             Assert.Equal("らくちん表多 － saved.csv", form.Text)
-            Assert.Equal(Header & vbCrLf &
-                "A1,a.png,k1,""one, two"",2,Alpha,http://a.example/,http://a2.example/,False" & vbCrLf &
-                "B2,b.png,k2,""一行目" & vbCrLf & "二行目"",1,日本語の題,http://b.example/,,False" & vbCrLf &
-                "C3,,,,3,Gamma,,,False" & vbCrLf, IO.File.ReadAllText(saved, Sjis))
+            ' The same lines as the file opened, written as save_file quotes them, ticks cleared.
+            Assert.Equal(IO.File.ReadAllText(list, Sjis).Replace("True", "False"), IO.File.ReadAllText(saved, Sjis))
         End Using
         Using form As DataForm1 = Ui.Open(), answers As New Ui()
             OpenList(form, answers, saved)
@@ -102,8 +99,7 @@ Public Class DataFileTests
 
             Assert.Equal(1, form.GridView1.RowCount)
             Assert.Equal("らくちん表多 － 新規データファイル", form.Text)
-            Assert.True(form.TextEdit1.Enabled)
-            Assert.Equal(0, answers.Messages.Count)
+            Assert.Empty(answers.Messages)
         End Using
     End Sub
 

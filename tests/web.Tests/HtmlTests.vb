@@ -1,6 +1,7 @@
 Imports System.Text
 
 Public Class HtmlTests
+    Private Const NoTemplate As String = "テンプレートが指定されていません。" & vbCrLf & "指定してからもう一度作成してください。|警告！"
     Private Const Template As String = "<a href=""$url_1$"">$title$</a> $url_2$ <img src=""$image$""> $memo$"
 
     Private Shared Sub LoadTemplate(ByVal form As DataForm1, ByVal answers As Ui)
@@ -94,9 +95,9 @@ Public Class HtmlTests
             form.TextEdit6.Text = ""
             form.SimpleButton2.PerformClick()
 
-            Assert.Equal({"テンプレートが指定されていません。" & vbCrLf & "指定してからもう一度作成してください。|警告！",
+            Assert.Equal({NoTemplate,
                           "データがありません。" & vbCrLf & "データを選択してからもう一度作成してください。|警告！",
-                          "テンプレートが指定されていません。" & vbCrLf & "指定してからもう一度作成してください。|警告！"}, answers.Messages)
+                          NoTemplate}, answers.Messages)
             Assert.Equal("", form.RichTextBox2.Text)
         End Using
     End Sub

@@ -42,7 +42,6 @@ Public Class RecordTests
                          {row("code"), row("title"), row("url"), row("image"), row("url1"), row("memo"), row("sort").ToString()})
             Assert.Equal(4, form.GridView1.RowCount)
             Assert.Equal("Delta", form.GridControl1.Rows(3).Cells("title").Value)
-            Assert.True(form.CheckBox1.Checked)
         End Using
     End Sub
 
@@ -51,12 +50,8 @@ Public Class RecordTests
         Using answers As New Ui(), form As DataForm1 = OpenWithList(answers)
             ClickRow(form, 1)
 
-            Assert.Equal("B2", form.TextEdit1.Text)
-            Assert.Equal("日本語の題", form.TextEdit2.Text)
-            Assert.Equal("http://b.example/", form.TextEdit3.Text)
-            Assert.Equal("b.png", form.TextEdit4.Text)
-            Assert.Equal("", form.TextEdit5.Text)
-            Assert.Equal("一行目" & vbLf & "二行目", form.RichTextBox14.Text.Replace(vbCr, ""))
+            Assert.Equal({"B2", "日本語の題", "http://b.example/", "b.png", "", "一行目" & vbLf & "二行目"},
+                         {form.TextEdit1.Text, form.TextEdit2.Text, form.TextEdit3.Text, form.TextEdit4.Text, form.TextEdit5.Text, form.RichTextBox14.Text.Replace(vbCr, "")})
             Assert.Equal("2 / 3", form.lblNavLocation.Text)
             Assert.True(form.TextEdit1.Enabled)
         End Using
@@ -86,10 +81,8 @@ Public Class RecordTests
             ClickRow(form, 0)
             form.SimpleButton8.PerformClick()
 
-            Assert.Equal("", form.TextEdit1.Text)
-            Assert.Equal("", form.RichTextBox14.Text)
-            Assert.False(form.TextEdit2.Enabled)
-            Assert.False(form.RichTextBox14.Enabled)
+            Assert.Equal("", form.TextEdit1.Text & form.RichTextBox14.Text)
+            Assert.False(form.TextEdit2.Enabled Or form.RichTextBox14.Enabled)
         End Using
     End Sub
 

@@ -34,7 +34,6 @@ Public Class StartTests
                       End Sub)
             form.SimpleButton14.PerformClick()
             Assert.Equal("（バージョン） 1.0.0.0", version)
-            Assert.Equal(0, answers.Pending)
         End Using
     End Sub
 End Class

@@ -2,10 +2,7 @@ Imports System.Reflection
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-''' <summary>
-''' Answers the program's dialogs and message boxes as a user would, in the order they come:
-''' a timer on the test's thread looks for each new modal window while the program waits on it.
-''' </summary>
+''' <summary>Answers the dialogs and message boxes in turn as a user would, while the program waits on them.</summary>
 Friend Class Ui
     Implements IDisposable
 
@@ -45,12 +42,6 @@ Friend Class Ui
     Public Sub Handle(ByVal steps As Action(Of Form))
         answers.Enqueue(steps)
     End Sub
-
-    Public ReadOnly Property Pending() As Integer
-        Get
-            Return answers.Count
-        End Get
-    End Property
 
     Private Sub timer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles timer.Tick
         If answers.Count = 0 Then Return
