@@ -414,8 +414,9 @@ Partial Public Class DataForm1
         If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
             RichTextBox5.Text = RichTextBox3.Text + vbCr + RichTextBox2.Text + vbCr + RichTextBox4.Text
             strPath = SaveFileDialog1.FileName
-            ' Only RichTextBox2 is written, as plain text.
-            RichTextBox2.SaveFile(strPath, RichTextBoxStreamType.PlainText)
+            ' Only RichTextBox2 is written, as plain text in the system's code page (Mono's
+            ' RichTextBox.SaveFile writes plain text as ASCII).
+            File.WriteAllText(strPath, RichTextBox2.Text, System.Text.Encoding.Default)
         End If
     End Sub
 #End Region

@@ -23,9 +23,9 @@ Partial Public Class DataForm1
         ' RichTextBox5 gets the full page: RichTextBox3, then RichTextBox2, then RichTextBox4,
         ' joined by carriage returns.
         RichTextBox5.Text = RichTextBox3.Text & vbCr & RichTextBox2.Text & vbCr & RichTextBox4.Text
-        ' The written file holds only RichTextBox2's text, saved as plain text. It overwrites
-        ' preview.html in the program folder each time.
-        RichTextBox2.SaveFile(filename, RichTextBoxStreamType.PlainText)
+        ' The written file holds only RichTextBox2's text, saved as plain text in the system's code
+        ' page. It overwrites preview.html in the program folder each time.
+        System.IO.File.WriteAllText(filename, RichTextBox2.Text, System.Text.Encoding.Default)
 
         ' Starting a file path goes through the shell, so the .html file opens in whatever program
         ' is set for that extension.

@@ -658,6 +658,7 @@ Partial Public Class DataForm1
         'RichTextBox1
         '
         Me.RichTextBox1.ContextMenu = Me.ContextMenu1
+        Me.RichTextBox1.DetectUrls = False
         Me.RichTextBox1.Location = New System.Drawing.Point(612, 74)
         Me.RichTextBox1.Name = "RichTextBox1"
         Me.RichTextBox1.Size = New System.Drawing.Size(560, 150)
@@ -887,6 +888,7 @@ Partial Public Class DataForm1
         'RichTextBox2
         '
         Me.RichTextBox2.ContextMenu = Me.ContextMenu1
+        Me.RichTextBox2.DetectUrls = False
         Me.RichTextBox2.Location = New System.Drawing.Point(612, 390)
         Me.RichTextBox2.Name = "RichTextBox2"
         Me.RichTextBox2.Size = New System.Drawing.Size(560, 200)

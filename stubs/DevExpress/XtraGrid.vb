@@ -15,7 +15,8 @@ Namespace DevExpress.XtraGrid
         Inherits DataGridView
 
         Private _mainView As DevExpress.XtraGrid.Views.Grid.GridView
-        Private _shownRow As Integer = -1
+        Private _userMove As Boolean
+        Private _lastRow As Integer = -1
 
         Public Sub New()
             AutoGenerateColumns = False
@@ -65,13 +66,26 @@ Namespace DevExpress.XtraGrid
             MyBase.OnCreateControl()
         End Sub
 
-        ' A row that the user moves to is made current first, so that the bound boxes show it
-        ' when SelectionChanged is raised.
+        ' A row that the user moves to by mouse or keyboard is made current first, so that the
+        ' bound boxes show it when SelectionChanged is raised.
+        Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+            _userMove = True
+            MyBase.OnMouseDown(e)
+            _userMove = False
+        End Sub
+
+        Protected Overrides Function ProcessDataGridViewKey(ByVal e As KeyEventArgs) As Boolean
+            _userMove = True
+            ProcessDataGridViewKey = MyBase.ProcessDataGridViewKey(e)
+            _userMove = False
+        End Function
+
         Protected Overrides Sub OnCurrentCellChanged(ByVal e As EventArgs)
             MyBase.OnCurrentCellChanged(e)
-            If CurrentCell Is Nothing OrElse Not ContainsFocus OrElse CurrentCell.RowIndex = _shownRow Then Return
-            _shownRow = CurrentCell.RowIndex
-            If Manager.Position <> _shownRow Then Manager.Position = _shownRow
+            Dim lastRow As Integer = _lastRow
+            _lastRow = If(CurrentCell Is Nothing, -1, CurrentCell.RowIndex)
+            If Not _userMove OrElse _lastRow < 0 OrElse _lastRow = lastRow Then Return
+            Manager.Position = _lastRow
             _mainView.RaiseSelectionChanged()
         End Sub
 

@@ -110,12 +110,9 @@ Public Class HtmlTests
             form.SimpleButton3.PerformClick()
             Assert.Equal("<table>表</table>", Clipboard.GetText())
 
-            ' Mono's RichTextBox writes plain text as ASCII.
-            form.RichTextBox2.Text = "<table>x</table>"
-
             answers.Choose(form.SaveFileDialog1, saved)
             form.SimpleButton4.PerformClick()
-            Assert.Equal("<table>x</table>", IO.File.ReadAllText(saved))
+            Assert.Equal("<table>表</table>", IO.File.ReadAllText(saved))
         End Using
     End Sub
 
@@ -142,10 +139,10 @@ Public Class HtmlTests
     <Fact>
     Public Sub BrowserPreviewWritesPreviewHtmlBesideTheProgramAndOpensIt()
         Using form As DataForm1 = Ui.Open()
-            form.RichTextBox2.Text = "<table>x</table>"
+            form.RichTextBox2.Text = "<table>表</table>"
             Dim preview As String = Path.Combine(Application.StartupPath, "preview.html")
             Assert.Equal(preview, Opened(Sub() form.SimpleButton16.PerformClick()))
-            Assert.Equal("<table>x</table>", IO.File.ReadAllText(preview))
+            Assert.Equal("<table>表</table>", IO.File.ReadAllText(preview))
             IO.File.Delete(preview)
         End Using
     End Sub

@@ -1,5 +1,4 @@
 Imports System.Drawing
-Imports System.Reflection
 
 Public Class RecordTests
 
@@ -9,12 +8,9 @@ Public Class RecordTests
         Return form
     End Function
 
-    ''' <summary>Moves to the row as a click on it does: the grid takes the focus, then the row.</summary>
-    Private Shared Sub ClickRow(ByVal form As DataForm1, ByVal row As Integer, Optional ByVal column As String = "title")
-        form.GridControl1.Focus()
-        Ui.Pump()
-        form.GridControl1.CurrentCell = form.GridControl1.Rows(row).Cells(column)
-        Ui.Pump()
+    Private Shared Sub ClickRow(ByVal form As DataForm1, ByVal row As Integer, Optional ByVal column As Integer = 3)
+        Dim cell As Rectangle = form.GridControl1.GetCellDisplayRectangle(column, row, False)
+        Ui.Click(form.GridControl1, New Point(cell.X + cell.Width \ 2, cell.Y + cell.Height \ 2))
     End Sub
 
     Private Shared Sub TypeInto(ByVal box As Control, ByVal text As String, ByVal nextBox As Control)
@@ -120,13 +116,7 @@ Public Class RecordTests
     <Fact>
     Public Sub TickInTheGridIsCountedAndAllOrNoneCanBeTicked()
         Using answers As New Ui(), form As DataForm1 = OpenWithList(answers)
-            ClickRow(form, 1, "ch")
-            Dim box As Rectangle = form.GridControl1.GetCellDisplayRectangle(0, 1, False)
-            Dim click As New MouseEventArgs(MouseButtons.Left, 1, box.X + box.Width \ 2, box.Y + box.Height \ 2, 0)
-            For Each handler As String In {"OnMouseDown", "OnMouseUp", "OnClick", "OnMouseClick"}
-                GetType(Control).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form.GridControl1, {click})
-            Next
-            Ui.Pump()
+            ClickRow(form, 1, 0)
             Assert.Same(form.TextBox5, form.ActiveControl)
             Assert.Equal(True, form.DataSet11.データテーブル.Rows(1)("ch"))
             Assert.Equal("選択データ数  1", form.Label27.Text)

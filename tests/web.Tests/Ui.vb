@@ -71,6 +71,13 @@ Friend Class Ui
         Pump()
     End Sub
 
+    ''' <summary>Clicks the point of the control through the X server, as a mouse does.</summary>
+    Public Shared Sub Click(ByVal control As Control, ByVal point As Drawing.Point)
+        point = control.PointToScreen(point)
+        Shell("xdotool mousemove --sync " & point.X & " " & point.Y & " click 1", AppWinStyle.Hide, True)
+        Pump()
+    End Sub
+
     ''' <summary>A new empty folder for the files of one test.</summary>
     Public Shared Function NewFolder() As String
         Dim folder As String = Path.Combine(Path.GetTempPath(), "web-tests-" & Guid.NewGuid().ToString("N"))
