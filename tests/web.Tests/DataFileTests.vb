@@ -39,6 +39,17 @@ Public Class DataFileTests
     End Sub
 
     <Fact>
+    Public Sub OpenWithUnsavedChangesAsksToSaveFirst()
+        Using form As DataForm1 = Ui.Open(), answers As New Ui()
+            form.CheckBox1.Checked = True
+            answers.Reply(DialogResult.No)
+            OpenList(form, answers, WriteList(Ui.NewFolder()))
+            Assert.Equal({"編集中のデータを保存しますか？|確認"}, answers.Messages)
+            Assert.Equal(3, form.GridView1.RowCount)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub OpenOfAFileThatLacksAColumnShowsTheErrorAndLeavesTheListEmpty()
         Using form As DataForm1 = Ui.Open(), answers As New Ui()
             Dim file As String = Path.Combine(Ui.NewFolder(), "short.csv")

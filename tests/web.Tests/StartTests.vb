@@ -25,6 +25,14 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub HelpHandsTheHelpFileToTheHelpViewer()
+        Using form As DataForm1 = Ui.Open()
+            form.SimpleButton13.PerformClick()
+            Assert.EndsWith("hyoutaHelp.chm", form.HelpProvider1.HelpNamespace)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AboutShowsTheVersionAndClosesOnItsButton()
         Using form As DataForm1 = Ui.Open(), answers As New Ui()
             Dim version As String = Nothing
