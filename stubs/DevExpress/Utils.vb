@@ -16,7 +16,6 @@ Namespace DevExpress.Utils
     Public Class ViewStyle
         Public ReadOnly Font As Font
         Public ReadOnly BackColor As Color
-        Public ReadOnly ForeColor As Color
 
         Public Sub New(ByVal name As String, ByVal parentName As String, ByVal font As Font, ByVal imageKey As String,
                        ByVal options As StyleOptions, ByVal useFont As Boolean, ByVal useImage As Boolean, ByVal wordWrap As Boolean,
@@ -24,7 +23,6 @@ Namespace DevExpress.Utils
                        ByVal backColor As Color, ByVal foreColor As Color)
             Me.Font = font
             Me.BackColor = backColor
-            Me.ForeColor = foreColor
         End Sub
     End Class
 

@@ -6,7 +6,6 @@ Imports System.Diagnostics
 Namespace DevExpress.XtraEditors.Controls
 
     Public Enum BorderStyles
-        [Default]
         NoBorder
         Dark
     End Enum

@@ -60,7 +60,6 @@ Namespace DevExpress.XtraGrid
                 shown.HeaderText = column.Caption
                 shown.Name = column.FieldName
                 shown.Tag = column
-                shown.Visible = column.Visible
                 Columns.Add(shown)
             Next
             MyBase.OnCreateControl()
@@ -125,7 +124,6 @@ Namespace DevExpress.XtraGrid.Columns
         Public Property Caption() As String = ""
         Public Property FieldName() As String = ""
         Public Property ColumnEdit() As RepositoryItem
-        Public Property Visible() As Boolean = True
     End Class
 
 End Namespace
