@@ -179,13 +179,15 @@ Namespace DevExpress.XtraEditors
     ''' through xdg-open.
     ''' </summary>
     Public Class HyperLinkEdit
-        Inherits LinkLabel
+        Inherits Label
 
         Private _editValue As Object
         Private ReadOnly _properties As DevExpress.XtraEditors.Repository.RepositoryItemHyperLinkEdit
 
         Public Sub New()
             _properties = New DevExpress.XtraEditors.Repository.RepositoryItemHyperLinkEdit(Me)
+            ForeColor = Color.Blue
+            Font = New Font(Font, FontStyle.Underline)
         End Sub
 
         Public ReadOnly Property Properties() As DevExpress.XtraEditors.Repository.RepositoryItemHyperLinkEdit
