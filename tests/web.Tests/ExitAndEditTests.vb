@@ -54,11 +54,11 @@ Public Class ExitAndEditTests
     <Fact>
     Public Sub EnterMovesBetweenOneLineBoxesAndMakesANewLineInTextAreas()
         Using form As DataForm1 = Ui.Open()
-            form.TextEdit1.Focus()
+            form.TextEdit3.Focus()
             Ui.Press(form, "Return")
-            Assert.Equal("TextEdit2", form.ActiveControl.Name)
+            Assert.Equal("TextEdit4", form.ActiveControl.Name)
             Ui.Press(form, "shift+Return")
-            Assert.Equal("TextEdit1", form.ActiveControl.Name)
+            Assert.Equal("TextEdit3", form.ActiveControl.Name)
 
             form.RichTextBox1.Focus()
             Ui.Press(form, "a Return b")
