@@ -207,7 +207,7 @@ Namespace DevExpress.XtraEditors
         End Property
 
         Friend Sub ShowCaption()
-            Dim target As String = If(_editValue Is Nothing, "", _editValue.ToString())
+            Dim target As String = Convert.ToString(_editValue)
             If _properties Is Nothing Then Return
             If _properties.Caption <> "" Then
                 Text = _properties.Caption
@@ -220,7 +220,7 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Sub OnClick(ByVal e As EventArgs)
             MyBase.OnClick(e)
-            Dim target As String = If(_editValue Is Nothing, "", _editValue.ToString())
+            Dim target As String = Convert.ToString(_editValue)
             ' The desktop's opener stands in for the Windows shell.
             If target <> "" Then Process.Start(New ProcessStartInfo("xdg-open", """" & target & """") With {.UseShellExecute = False})
         End Sub
