@@ -433,6 +433,7 @@ Partial Public Class DataForm1
             '選択を何かしているので
             If MessageBox.Show("ファイルを保存しますか？", "確認", MessageBoxButtons.YesNo, MessageBoxIcon.Information) =
                 DialogResult.Yes Then
+                CheckBox2.Checked = False
                 save_file()
                 If CheckBox2.Checked = False Then
                     strbuf_bin2 = Application.StartupPath + "\" + "preview.html"

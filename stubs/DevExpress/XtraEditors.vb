@@ -172,6 +172,14 @@ Namespace DevExpress.XtraEditors
             MyBase.OnValueChanged(e)
             RaiseEvent EditValueChanged(Me, e)
         End Sub
+
+        ' Mono's NumericUpDown marks its own write-back of the text and takes the next text change
+        ' for it; when the text was already the same no change comes, and the next value typed
+        ' would be dropped. The mark is cleared once the write-back is done, as on Windows.
+        Protected Overrides Sub UpdateEditText()
+            MyBase.UpdateEditText()
+            ChangingText = False
+        End Sub
     End Class
 
     ''' <summary>

@@ -153,14 +153,18 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         ''' <summary>
         ''' Ends the grid's cell edit and the current row's edit: what the bound boxes hold is
-        ''' written to the row first.
+        ''' written to the row first. A box that still shows the row's own value is left alone,
+        ''' so an empty box bound to a number column is not written back.
         ''' </summary>
         Public Sub UpdateCurrentRow()
             GridControl.EndEdit()
             Dim manager As CurrencyManager = GridControl.Manager
             If manager.Count = 0 Then Return
+            Dim fields As PropertyDescriptorCollection = manager.GetItemProperties()
             For Each binding As Binding In manager.Bindings
-                binding.WriteValue()
+                Dim shown As Object = TypeDescriptor.GetProperties(binding.Control)(binding.PropertyName).GetValue(binding.Control)
+                Dim held As Object = fields(binding.BindingMemberInfo.BindingField).GetValue(manager.Current)
+                If Convert.ToString(shown) <> Convert.ToString(held) Then binding.WriteValue()
             Next
             manager.EndCurrentEdit()
             ' Mono's grid shows a committed new row twice: it is shown anew from the data.

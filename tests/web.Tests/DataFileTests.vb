@@ -107,8 +107,13 @@ Public Class DataFileTests
             OpenList(form, answers, WriteList(Ui.NewFolder()))
             form.SimpleButton20.PerformClick()
             Ui.Pump()
+            ' The new row has no sort; a code typed into it reaches it when the box is left.
+            form.TextEdit1.Focus()
+            Ui.Press(form, "n 1 Return")
 
             Assert.Equal(1, form.GridView1.RowCount)
+            Assert.Equal("n1", form.DataSet11.データテーブル.Rows(0)("code"))
+            Assert.Equal("n1", form.GridControl1.Rows(0).Cells("code").Value)
             Assert.Equal("らくちん表多 － 新規データファイル", form.Text)
             Assert.Empty(answers.Messages)
         End Using

@@ -1,22 +1,32 @@
 Public Class ExitAndEditTests
     Private Shared ReadOnly Preview As String = Path.Combine(Application.StartupPath, "preview.html")
+    Private Const Ask As String = "ファイルを保存しますか？|確認"
 
     <Fact>
     Public Sub ExitWithUnsavedChangesSavesOrConfirmsThenCloses()
         Dim saved As String = Path.Combine(Ui.NewFolder(), "exit.csv")
         Using form As DataForm1 = Ui.Open(), answers As New Ui()
             form.CheckBox1.Checked = True
+            answers.Reply(DialogResult.Yes)
+            answers.Choose(form.SaveFileDialog1, Nothing)
+            answers.Reply(DialogResult.OK)
+            form.SimpleButton6.PerformClick()
             answers.Reply(DialogResult.No)
             answers.Reply(DialogResult.No)
             form.SimpleButton6.PerformClick()
             Assert.False(form.IsDisposed)
 
+            Assert.Equal({Ask, "ファイルを保存しませんでした！|確認", Ask, "本当に保存しないで終了しますか？|確認"}, answers.Messages)
+
+            ' The save dialog is shown again, so a new Ui answers it.
             IO.File.WriteAllText(Preview, "")
-            answers.Reply(DialogResult.Yes)
-            answers.Choose(form.SaveFileDialog1, saved)
-            answers.Reply(DialogResult.OK)
-            form.SimpleButton6.PerformClick()
-            Assert.Equal({"ファイルを保存しますか？|確認", "本当に保存しないで終了しますか？|確認", "ファイルを保存しますか？|確認", "ファイルを保存しました！|確認"}, answers.Messages)
+            Using saving As New Ui()
+                saving.Reply(DialogResult.Yes)
+                saving.Choose(form.SaveFileDialog1, saved)
+                saving.Reply(DialogResult.OK)
+                form.SimpleButton6.PerformClick()
+                Assert.Equal({Ask, "ファイルを保存しました！|確認"}, saving.Messages)
+            End Using
             Assert.True(IO.File.Exists(saved))
             Assert.False(IO.File.Exists(Preview))
             Assert.True(form.IsDisposed)

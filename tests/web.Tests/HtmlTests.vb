@@ -40,11 +40,15 @@ Public Class HtmlTests
             Assert.Equal("<td colspan=""1"" height=""50""></td>", form.RichTextBox13.Text)
             form.SpinEdit2.EditValue = 100
             Assert.Equal("<td width=""100""></td>", form.RichTextBox12.Text)
-            form.SpinEdit1.EditValue = 3
-            Assert.Equal("<td colspan=""5"" height=""50""></td>", form.RichTextBox13.Text)
+            ' Each value typed into the box is taken once it is left.
+            For Each typed As Integer In {3, 2}
+                form.SpinEdit1.Focus()
+                Ui.Press(form, "ctrl+a " & typed & " Return")
+                Assert.Equal("<td colspan=""" & (typed * 2 - 1) & """ height=""50""></td>", form.RichTextBox13.Text)
+            Next
             form.SpinEdit2.EditValue = 0
             Assert.Equal("", form.RichTextBox12.Text)
-            Assert.Equal("<td colspan=""3"" height=""50""></td>", form.RichTextBox13.Text)
+            Assert.Equal("<td colspan=""2"" height=""50""></td>", form.RichTextBox13.Text)
             form.SpinEdit3.EditValue = 0
             Assert.Equal("", form.RichTextBox13.Text)
             form.SpinEdit1.EditValue = 0
