@@ -16,17 +16,12 @@ Public Class ExitAndEditTests
             form.SimpleButton6.PerformClick()
             Assert.False(form.IsDisposed)
 
-            Assert.Equal({Ask, "ファイルを保存しませんでした！|確認", Ask, "本当に保存しないで終了しますか？|確認"}, answers.Messages)
-
-            ' The save dialog is shown again, so a new Ui answers it.
             IO.File.WriteAllText(Preview, "")
-            Using saving As New Ui()
-                saving.Reply(DialogResult.Yes)
-                saving.Choose(form.SaveFileDialog1, saved)
-                saving.Reply(DialogResult.OK)
-                form.SimpleButton6.PerformClick()
-                Assert.Equal({Ask, "ファイルを保存しました！|確認"}, saving.Messages)
-            End Using
+            answers.Reply(DialogResult.Yes)
+            answers.Choose(form.SaveFileDialog1, saved)
+            answers.Reply(DialogResult.OK)
+            form.SimpleButton6.PerformClick()
+            Assert.Equal({Ask, "ファイルを保存しませんでした！|確認", Ask, "本当に保存しないで終了しますか？|確認", Ask, "ファイルを保存しました！|確認"}, answers.Messages)
             Assert.True(IO.File.Exists(saved))
             Assert.False(IO.File.Exists(Preview))
             Assert.True(form.IsDisposed)

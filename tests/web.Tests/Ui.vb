@@ -45,6 +45,8 @@ Friend Class Ui
 
     Private Sub timer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles timer.Tick
         If answers.Count = 0 Then Return
+        ' A dialog that is closed is answered again when it is shown again (Mono's file dialogs reuse their form).
+        seen.RemoveWhere(Function(f) Not f.Visible)
         For Each form As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If form.Modal AndAlso form.Visible AndAlso seen.Add(form) Then
                 Try
