@@ -127,6 +127,8 @@ Partial Public Class DataForm1
         Else
             Me.BindingContext(Me.DataSet11, "データテーブル").CancelCurrentEdit()
             lblNavLocation.Text = "0" + " / " & Me.GridView1.RowCount
+            ' A cancelled dialog keeps the ticks and the unsaved-changes flag as they were.
+            Exit Sub
         End If
         ''----row0クリア"cg"リセット
         aRowcnt = Me.DataSet11.データテーブル.Rows.Count
@@ -228,11 +230,12 @@ Partial Public Class DataForm1
 
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
+                CheckBox2.Checked = True
             End Try
         Else
             MessageBox.Show("ファイルを保存しませんでした！", "確認", MessageBoxButtons.OK)
             ' CheckBox2 tells the exit handler not to close the form after a save that was
-            ' cancelled.
+            ' cancelled or failed.
             CheckBox2.Checked = True
         End If
     End Sub
@@ -414,9 +417,9 @@ Partial Public Class DataForm1
         If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
             RichTextBox5.Text = RichTextBox3.Text + vbCr + RichTextBox2.Text + vbCr + RichTextBox4.Text
             strPath = SaveFileDialog1.FileName
-            ' Only RichTextBox2 is written, as plain text in the system's code page (Mono's
-            ' RichTextBox.SaveFile writes plain text as ASCII).
-            File.WriteAllText(strPath, RichTextBox2.Text, System.Text.Encoding.Default)
+            ' The full page in RichTextBox5 is written, as plain text in the system's code page
+            ' (Mono's RichTextBox.SaveFile writes plain text as ASCII).
+            File.WriteAllText(strPath, RichTextBox5.Text, System.Text.Encoding.Default)
         End If
     End Sub
 #End Region
@@ -576,15 +579,14 @@ Partial Public Class DataForm1
                             "データを選択してからもう一度作成してください。", "警告！", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If
-        'ページ数の計算
-        TextBox6.Text = 四捨五入.calc_hasu(Me.DataView1.Count / SpinEdit1.EditValue, 5, 2)
-
         GridView1.UpdateCurrentRow()
         ' The filter and sort are set again after UpdateCurrentRow so that a pending grid edit to
-        ' ch or sort is counted. Entries are emitted in ascending sort order.
+        ' ch or sort is counted, in the page count too. Entries are emitted in ascending sort order.
         Me.DataView1.Sort = "sort ASC"
         Me.DataView1.RowFilter = "ch = true"
         count = Me.DataView1.Count
+        'ページ数の計算
+        TextBox6.Text = 四捨五入.calc_hasu(Me.DataView1.Count / SpinEdit1.EditValue, 5, 2)
         i = 0
         chk = 1
         n = 1
@@ -648,6 +650,9 @@ Partial Public Class DataForm1
                                     RichTextBox1.Text + vbCr + _
                                     RichTextBox9.Text + vbCr)
                 End Select
+                ' The last entry closes a row that is not full with RichTextBox11. A full row has
+                ' closed it already and set chk to 0.
+                If i = count - 1 AndAlso chk <> 0 Then str_temp = str_temp + RichTextBox11.Text + vbCr
             End If
 
             strresult = str_temp
@@ -707,6 +712,8 @@ Partial Public Class DataForm1
                 j = 0
                 RTB2.Text = ""
                 RTB.Text = ""
+                RTB2.Dispose()
+                RTB.Dispose()
             End If
             StrMemo = StrMemo + strresult
             chk = chk + 1

@@ -23,9 +23,9 @@ Partial Public Class DataForm1
         ' RichTextBox5 gets the full page: RichTextBox3, then RichTextBox2, then RichTextBox4,
         ' joined by carriage returns.
         RichTextBox5.Text = RichTextBox3.Text & vbCr & RichTextBox2.Text & vbCr & RichTextBox4.Text
-        ' The written file holds only RichTextBox2's text, saved as plain text in the system's code
-        ' page. It overwrites preview.html in the program folder each time.
-        System.IO.File.WriteAllText(filename, RichTextBox2.Text, System.Text.Encoding.Default)
+        ' The written file holds that full page, saved as plain text in the system's code page. It
+        ' overwrites preview.html in the program folder each time.
+        System.IO.File.WriteAllText(filename, RichTextBox5.Text, System.Text.Encoding.Default)
 
         ' Starting a file path goes through the shell, so the .html file opens in whatever program
         ' is set for that extension.
@@ -117,7 +117,8 @@ Partial Public Class DataForm1
         If CheckBox1.Checked = True Then
             If MessageBox.Show("編集中のデータを保存しますか？", "確認", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.Yes Then
                 save_file()
-                CheckBox1.Checked = False
+                ' A cancelled or failed save (CheckBox2) keeps the unsaved-changes flag.
+                If CheckBox2.Checked = False Then CheckBox1.Checked = False
                 ' After saving, opening is asked again. Answering No still runs enabled_false and
                 ' syokiti without opening a file.
                 If MessageBox.Show("続いてデータファイルを開きますか？", "確認", MessageBoxButtons.YesNo) = DialogResult.Yes Then
@@ -150,8 +151,10 @@ Partial Public Class DataForm1
 
         If CheckBox1.Checked = True Then
             If MessageBox.Show("編集中のデータを保存しますか？", "確認", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.Yes Then
-                ' Choosing to save only saves. The table is not cleared, and CheckBox1 stays set.
+                ' Choosing to save saves first. A save clears CheckBox1, so this handler then runs again
+                ' and starts the new file. A cancelled or failed save keeps the list and CheckBox1.
                 save_file()
+                If CheckBox1.Checked = False Then SimpleButton20_Click(sender, e)
             Else
                 DataSet11.データテーブル.Clear()
                 CheckBox1.Checked = False

@@ -46,7 +46,9 @@ Module 四捨五入
 				mos = 0
             Case 2
 				'切上げ
-				mos = 0.9
+				' Any remainder moves up: the negated amount is floored, and negated back below.
+				mos = 0
+				p_kingaku = -CDec(p_kingaku)
             Case 3
 				'四捨五入
                 mos = 0.5
@@ -66,6 +68,7 @@ Module 四捨五入
             Case 6, 7			'角・銭
                 calc_hasu = Int((p_kingaku * baitosu + mos)) / baitosu
         End Select
+        If p_hasusyori = 2 Then calc_hasu = -calc_hasu
 
     End Function
 

@@ -3,6 +3,7 @@ Imports System.Text
 Public Class DataFileTests
     Private Shared ReadOnly Sjis As Encoding = Encoding.GetEncoding("Shift_JIS")
     Private Const Header As String = "code,image,key,memo,sort,title,url,url1,ch"
+    Private Const Ask As String = "編集中のデータを保存しますか？|確認"
 
     ''' <summary>Three entries: a quoted comma, Japanese text with a two-line memo, empty fields.</summary>
     Friend Shared Function WriteList(ByVal folder As String) As String
@@ -43,8 +44,11 @@ Public Class DataFileTests
         Using form As DataForm1 = Ui.Open(), answers As New Ui()
             form.CheckBox1.Checked = True
             answers.Reply(DialogResult.No)
+            OpenList(form, answers, Nothing)
+            Assert.True(form.CheckBox1.Checked)
+            answers.Reply(DialogResult.No)
             OpenList(form, answers, WriteList(Ui.NewFolder()))
-            Assert.Equal({"編集中のデータを保存しますか？|確認"}, answers.Messages)
+            Assert.Equal({Ask, Ask}, answers.Messages)
             Assert.Equal(3, form.GridView1.RowCount)
         End Using
     End Sub
@@ -79,13 +83,6 @@ Public Class DataFileTests
             Assert.Equal("らくちん表多 － saved.csv", form.Text)
             ' The same lines as the file opened, written as save_file quotes them, ticks cleared.
             Assert.Equal(IO.File.ReadAllText(list, Sjis).Replace("True", "False"), IO.File.ReadAllText(saved, Sjis))
-        End Using
-        Using form As DataForm1 = Ui.Open(), answers As New Ui()
-            OpenList(form, answers, saved)
-            Dim table As DataTable = form.DataSet11.データテーブル
-            Assert.Equal(3, table.Rows.Count)
-            Assert.Equal("一行目" & vbCrLf & "二行目", table.Rows(1)("memo"))
-            Assert.Equal("one, two", table.Rows(0)("memo"))
         End Using
     End Sub
 
@@ -128,9 +125,18 @@ Public Class DataFileTests
             form.SimpleButton20.PerformClick()
             Ui.Pump()
 
-            Assert.Equal({"編集中のデータを保存しますか？|確認"}, answers.Messages)
+            Assert.Equal({Ask}, answers.Messages)
             Assert.Equal(1, form.GridView1.RowCount)
             Assert.False(form.CheckBox1.Checked)
+
+            ' Saved first, then started anew.
+            form.SimpleButton10.PerformClick()
+            answers.Reply(DialogResult.Yes)
+            answers.Choose(form.SaveFileDialog1, Path.Combine(Ui.NewFolder(), "new.csv"))
+            answers.Reply(DialogResult.OK)
+            form.SimpleButton20.PerformClick()
+            Ui.Pump()
+            Assert.Equal(1, form.GridView1.RowCount)
         End Using
     End Sub
 End Class

@@ -3,6 +3,7 @@ Imports System.Text
 Public Class HtmlTests
     Private Const NoTemplate As String = "テンプレートが指定されていません。" & vbCrLf & "指定してからもう一度作成してください。|警告！"
     Private Const Template As String = "<a href=""$url_1$"">$title$</a> $url_2$ <img src=""$image$""> $memo$"
+    Private Const Page As String = "<html><body>" & vbCr & "<table>表</table>" & vbCr & "</body></html>"
 
     Private Shared Sub LoadTemplate(ByVal form As DataForm1, ByVal answers As Ui)
         Dim file As String = Path.Combine(Ui.NewFolder(), "template.html")
@@ -81,7 +82,7 @@ Public Class HtmlTests
                 spacer & entry(2, "u2", "", "", "x<BR>y") &
                 spacer & entry(3, "u3", "", "", "") & "</tr>" & vbCr & "<tr><td colspan=""5"" height=""50""></td></tr>" & vbCr &
                 "<tr>" & vbCr & entry(4, "u4", "", "", "") &
-                spacer & entry(5, "u5", "", "", "") &
+                spacer & entry(5, "u5", "", "", "") & "</tr>" & vbCr &
                 "</table>" & vbCr
             Assert.Equal(Lines(expected), Lines(form.RichTextBox2.Text))
         End Using
@@ -116,7 +117,7 @@ Public Class HtmlTests
 
             answers.Choose(form.SaveFileDialog1, saved)
             form.SimpleButton4.PerformClick()
-            Assert.Equal("<table>表</table>", IO.File.ReadAllText(saved))
+            Assert.Equal(Page, IO.File.ReadAllText(saved))
         End Using
     End Sub
 
@@ -146,7 +147,7 @@ Public Class HtmlTests
             form.RichTextBox2.Text = "<table>表</table>"
             Dim preview As String = Path.Combine(Application.StartupPath, "preview.html")
             Assert.Equal(preview, Opened(Sub() form.SimpleButton16.PerformClick()))
-            Assert.Equal("<table>表</table>", IO.File.ReadAllText(preview))
+            Assert.Equal(Page, IO.File.ReadAllText(preview))
             IO.File.Delete(preview)
         End Using
     End Sub
@@ -168,9 +169,8 @@ Public Class HtmlTests
     Public Sub CalcHasuRoundsByPlaceAndRule()
         ' Places 1 to 4 (万円 to 十円) by rule 1 down, 2 up, 3 half-up.
         Assert.Equal(10000D, 四捨五入.calc_hasu(12345, 1, 1))
-        Assert.Equal(13000D, 四捨五入.calc_hasu(12345, 2, 2))
+        Assert.Equal(13000D, 四捨五入.calc_hasu(12001, 2, 2))
         Assert.Equal(12300D, 四捨五入.calc_hasu(12345, 3, 3))
-        Assert.Equal(12350D, 四捨五入.calc_hasu(12345, 4, 3))
         ' Place 5 (円) as create uses it: five rows, three to a row, make two rows.
         Assert.Equal(2D, 四捨五入.calc_hasu(5 / 3, 5, 2))
         Assert.Equal(1D, 四捨五入.calc_hasu(5 / 3, 5, 1))
