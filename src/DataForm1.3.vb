@@ -116,6 +116,7 @@ Partial Public Class DataForm1
         ' CheckBox1 is the unsaved-changes flag. The Leave handlers set it.
         If CheckBox1.Checked = True Then
             If MessageBox.Show("編集中のデータを保存しますか？", "確認", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.Yes Then
+                CheckBox2.Checked = False
                 save_file()
                 ' A cancelled or failed save (CheckBox2) keeps the unsaved-changes flag.
                 If CheckBox2.Checked = False Then CheckBox1.Checked = False
