@@ -388,11 +388,11 @@ Partial Public Class DataForm1
 
     Private Sub DataForm1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'CLOSEポタンを無効にする
-        DeleteMenu(GetSystemMenu(Me.Handle, 0), SC_CLOSE, 0)
+        DeleteMenu(GetSystemMenu(Me.Handle, 0), SC_CLOSE, MF_BYCOMMAND)
         ' The Close item is removed so that the window's close button is disabled and exit goes
         ' through the save prompt. The item at position 5 is removed by position, not by command
         ' ID.
-        DeleteMenu(GetSystemMenu(Me.Handle, 0), 5, MF_BYPOSITION)
+        DeleteMenu(GetSystemMenu(Me.Handle, 0), SC_Line, MF_BYPOSITION)
         ' The title bar is redrawn so the changed system menu takes effect.
         DrawMenuBar(Me.Handle)
         'ヘルプ
