@@ -87,7 +87,6 @@ Partial Public Class DataForm1
         Dim aRowcnt As Integer
         Dim aConn As OleDbConnection = New OleDbConnection()
         Dim aCmd As OleDbCommand = New OleDbCommand()
-        Dim aDs As DataSet = New DataSet
         Dim aDAdapter As OleDbDataAdapter = New OleDbDataAdapter()
         Dim i As Integer
         Dim strDir As String
@@ -114,7 +113,6 @@ Partial Public Class DataForm1
                 aCmd.CommandText = "SELECT " + "code, " + "image, " + "key, " + "memo, " +
                                    "sort, " + "title, " + "url, " + "url1, " + "ch" + " " + "FROM [" + StrFile + "]"
                 aDAdapter.SelectCommand = aCmd
-                aDs.Clear()
 
                 aDAdapter.Fill(Me.DataSet11.データテーブル)
                 Me.Text = "らくちん表多" + "" + " － " + TextBox7.Text
@@ -154,7 +152,6 @@ Partial Public Class DataForm1
                 "テキストファイル(*.txt)|*.txt"
         Me.SaveFileDialog1.InitialDirectory = TextBox8.Text
 
-        Dim aFileName As String = TextBox7.Text
         Me.SaveFileDialog1.FileName = TextBox7.Text
         If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
             Try
