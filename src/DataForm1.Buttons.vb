@@ -728,11 +728,11 @@ Partial Public Class DataForm1
 #Region "設定&ヘルプ"
 
     Private Sub SimpleButton14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton14.Click
-        Dim oForm2 As New Form1
+        Dim oForm1 As New Form1
 
         ' A form shown with ShowDialog is not disposed when it closes, so it is disposed here.
-        oForm2.ShowDialog(Me)
-        oForm2.Dispose()
+        oForm1.ShowDialog(Me)
+        oForm1.Dispose()
 
     End Sub
 

@@ -268,7 +268,7 @@ Partial Public Class DataForm1
         Me.RichTextBox14.BackColor = Color.LightPink
     End Sub
 
-    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub DataForm1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' Multiline rich text boxes are skipped so Enter still breaks lines there.
         If TypeOf Me.ActiveControl Is RichTextBox Then
             Exit Sub
@@ -283,7 +283,7 @@ Partial Public Class DataForm1
         End If
 
     End Sub
-    Private Sub Form1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+    Private Sub DataForm1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         If TypeOf Me.ActiveControl Is RichTextBox Then
             Exit Sub
         End If
