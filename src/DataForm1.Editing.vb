@@ -1,15 +1,9 @@
-Imports DevExpress.XtraNavBar
 Imports System.Data.OleDb
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraGrid.Views
 
 Partial Public Class DataForm1
     Inherits System.Windows.Forms.Form
-
-#Region " Windows フォーム デザイナで生成されたコード "
-
-
-#End Region
 
     Private Sub HyperLinkEdit2_OpenLink(ByVal sender As Object, ByVal e As EventArgs) Handles HyperLinkEdit2.Click
         ' The link target comes from TextEdit4, the edit box, not from the bound TextEdit8. Text
